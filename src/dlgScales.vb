@@ -351,6 +351,9 @@ Public Class dlgScales
             Call Form1.ReadScaleFile(Me.ScaleListCopy, openFileDialog1.FileName)
 
             Call Me.FillScaleList()
+            ' The refilled list has no selection; the editors follow it, so that OK stores nothing
+            ' into a loaded scale.
+            Call lstScales_SelectedIndexChanged(sender, e)
 
         End If
     End Sub
