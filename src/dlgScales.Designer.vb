@@ -40,6 +40,7 @@ Partial Class dlgScales
         Me.LoadScalesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SaveScalesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ImportScaleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.lstScales = New System.Windows.Forms.ListBox
         Me.btnMoveUp = New System.Windows.Forms.Button
         Me.btnMoveDown = New System.Windows.Forms.Button
@@ -163,7 +164,7 @@ Partial Class dlgScales
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LoadScalesToolStripMenuItem, Me.SaveScalesToolStripMenuItem, Me.ToolStripMenuItem1})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LoadScalesToolStripMenuItem, Me.SaveScalesToolStripMenuItem, Me.ToolStripMenuItem1, Me.ImportScaleToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "File"
@@ -184,6 +185,12 @@ Partial Class dlgScales
         '
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
         Me.ToolStripMenuItem1.Size = New System.Drawing.Size(144, 6)
+        '
+        'ImportScaleToolStripMenuItem
+        '
+        Me.ImportScaleToolStripMenuItem.Name = "ImportScaleToolStripMenuItem"
+        Me.ImportScaleToolStripMenuItem.Size = New System.Drawing.Size(147, 22)
+        Me.ImportScaleToolStripMenuItem.Text = "Import Scale ..."
         '
         'lstScales
         '
@@ -272,5 +279,6 @@ Partial Class dlgScales
     Friend WithEvents LoadScalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaveScalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImportScaleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

@@ -205,7 +205,7 @@ Public Class dlgScales
     Private Sub cbInstrument_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbInstrument.SelectionChangeCommitted
     End Sub
 
-    Private Sub ImportScaleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImportScaleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportScaleToolStripMenuItem.Click
 
         Dim openFileDialog1 As OpenFileDialog = New OpenFileDialog()
         openFileDialog1.Filter = "XML Config File (*.xml)|*.xml"

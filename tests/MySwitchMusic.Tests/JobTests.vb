@@ -213,6 +213,23 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Sub Import_AddsTheSettingsFilesScaleAsUserScale()
+        Dim Cfg As New Form1.clsCfg With {.Instrument = 40, .NoteDuration = 700}
+        Cfg.Notes = {62, 64, 66}
+        Form1.WriteCfg(Cfg, Form1.CfgFile)
+        Editor(Sub(d)
+                   ChooseFile(AddressOf d.ImportScaleToolStripMenuItem.PerformClick, Form1.CfgFile)
+                   ChooseFile(AddressOf d.ImportScaleToolStripMenuItem.PerformClick, Form1.CfgFile)
+                   Assert.Equal(2, d.lstScales.SelectedIndex)
+                   d.OK_Button.PerformClick()
+               End Sub)
+        Assert.Equal({"New Scale", "User Scale", "User Scale"}, Main.ScaleList.Select(Function(s) s.Name))
+        Assert.Equal({62, 64, 66, 0, 0, 0, 0, 0}, Main.ScaleList(2).Notes)
+        Assert.Equal(40, Main.ScaleList(2).Instrument)
+        Assert.Equal(700, Main.ScaleList(2).NoteDuration)
+    End Sub
+
+    <Fact>
     Sub Keys_AreLearnedResetAndKeptInTheSettingsFile()
         Settings(Sub(d)
                      d.Button1.PerformClick()
