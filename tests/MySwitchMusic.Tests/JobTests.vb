@@ -34,7 +34,7 @@ Public Class JobTests
 
     ''' <summary>
     ''' Calls open, which shows a form modally, and runs act on that form once it is shown. An
-    ''' exception in act closes the form and fails the test.
+    ''' exception in act closes the form and fails the test; one in an event handler fails it too.
     ''' </summary>
     Private Shared Sub OnNextForm(ByVal open As Action, ByVal act As Action(Of Form))
         Dim known As Integer = Application.OpenForms.Count
@@ -54,9 +54,12 @@ Public Class JobTests
                                      f.Close()
                                  End Try
                              End Sub
+        Dim onThreadException As Threading.ThreadExceptionEventHandler = Sub(s, e) failure = e.Exception
+        AddHandler Application.ThreadException, onThreadException
         tmr.Start()
         open()
         tmr.Dispose()
+        RemoveHandler Application.ThreadException, onThreadException
         If failure IsNot Nothing Then Throw New Exception("in the modal form", failure)
         Assert.True(ran, "no form was shown")
     End Sub
@@ -201,6 +204,9 @@ Public Class JobTests
                    d.lstScales.SelectedIndex = 1
                    ChooseFile(AddressOf d.SaveScalesToolStripMenuItem.PerformClick, FileName)
                    d.btnAddNew.PerformClick()
+                   ChooseFile(AddressOf d.LoadScalesToolStripMenuItem.PerformClick, FileName)
+                   d.txtName.Focus()
+                   d.txtNotes.Focus()
                    d.lstScales.SelectedIndex = 1
                    d.txtName.Text = "edited"
                    ChooseFile(AddressOf d.LoadScalesToolStripMenuItem.PerformClick, FileName)
