@@ -134,7 +134,8 @@ Public Class dlgScales
 
                 If lstScales.Items.Count > 0 Then
                     lstScales.SelectedIndex = SelectedScale
-
+                Else
+                    SelectedScale = -1
                 End If
 
             End If

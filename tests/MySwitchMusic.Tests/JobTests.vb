@@ -173,9 +173,12 @@ Public Class JobTests
                    Assert.Equal(2, d.lstScales.Items.Count)
                    Answer(AddressOf d.btnDelScale.PerformClick, "Yes")
                    Assert.Equal(0, d.lstScales.SelectedIndex)
+                   Answer(AddressOf d.btnDelScale.PerformClick, "Yes")
+                   d.txtName.Focus()
+                   d.txtNotes.Focus()
                    d.OK_Button.PerformClick()
                End Sub)
-        Assert.Equal({"A"}, Main.ScaleList.Select(Function(s) s.Name))
+        Assert.Empty(Main.ScaleList)
     End Sub
 
     <Fact>
