@@ -173,6 +173,7 @@ Public Class JobTests
                    Assert.Equal(2, d.lstScales.Items.Count)
                    Answer(AddressOf d.btnDelScale.PerformClick, "Yes")
                    Assert.Equal(0, d.lstScales.SelectedIndex)
+                   Assert.Equal({"A"}, d.lstScales.Items.Cast(Of String))
                    Answer(AddressOf d.btnDelScale.PerformClick, "Yes")
                    d.txtName.Focus()
                    d.txtNotes.Focus()
