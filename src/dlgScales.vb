@@ -233,7 +233,7 @@ Public Class dlgScales
             If UBound(Cfg.Notes) < 7 Then ReDim Preserve Cfg.Notes(7)
 
             With Me.ScaleListCopy(Me.ScaleListCopy.Count - 1)
-                For i As Integer = 0 To UBound(Me.ScaleListCopy(Me.ScaleListCopy.Count - 1).Notes)
+                For i As Integer = 0 To UBound(.Notes)
                     .Notes(i) = Cfg.Notes(i)
                 Next
                 .NoteDuration = Cfg.NoteDuration
@@ -312,7 +312,7 @@ Public Class dlgScales
         Dim iIdx As Integer = Me.lstScales.SelectedIndex
 
         ' The last entry has no successor, so it is not moved down.
-        If iIdx <= Me.lstScales.Items.Count - 1 - 1 Then
+        If iIdx <= Me.lstScales.Items.Count - 2 Then
             Call SwapScales(iIdx, iIdx + 1)
             Call FillScaleList()
             Me.lstScales.SelectedIndex = iIdx + 1
