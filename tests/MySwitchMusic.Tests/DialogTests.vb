@@ -1,8 +1,8 @@
-' The jobs as a user runs them: Form1 opens each dialog from its menu, and the dialog is worked
+' What a user does: Form1 opens each dialog from its menu, and the dialog is worked
 ' while it is shown modally.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-Public Class JobTests
+Public Class DialogTests
     Implements IDisposable
 
     ' One folder that stays: Mono's file dialog opens in the folder it last used, and shows an
